@@ -4,11 +4,7 @@
 ''' </summary>
 Public Class ErrorPathTests
     Private Shared Function ClientWithoutService() As ServicioTimbradoWS
-        Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
-        Return New ServicioTimbradoWS() With {.Url = "http://127.0.0.1:" & port & "/ws/servicio.do"}
+        Return New ServicioTimbradoWS() With {.Url = "http://127.0.0.1:" & StandIn.FreePort() & "/ws/servicio.do"}
     End Function
 
     <Fact>
@@ -22,7 +18,7 @@ Public Class ErrorPathTests
         Dim completed As New TaskCompletionSource(Of consultarCreditosDisponiblesCompletedEventArgs)()
         AddHandler client.consultarCreditosDisponiblesCompleted, Sub(sender, e) completed.SetResult(e)
         client.consultarCreditosDisponiblesAsync("demo-key")
-        Dim args As consultarCreditosDisponiblesCompletedEventArgs = Await completed.Task
+        Dim args As consultarCreditosDisponiblesCompletedEventArgs = Await Within(completed.Task)
         Assert.IsType(Of WebException)(args.Error)
         Assert.False(args.Cancelled)
         Assert.Throws(Of Reflection.TargetInvocationException)(Function() args.Result)
