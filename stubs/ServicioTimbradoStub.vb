@@ -72,10 +72,8 @@ Public Class Servicio
     Private Function Despachar(ByVal operacion As String, ByVal a As Dictionary(Of String, String)) As (String, String, String)
         If a("apikey") <> Me.apikey Then Return ("401", "Apikey no válida", "")
         Select Case operacion
-            Case "timbrar", "timbrar3", "timbrarConSello", "timbrarRetencion", "timbrarSP"
-                Return Me.Timbrar(If(a.ContainsKey("xml"), a("xml"), a("xmlCFDI")), True, False)
-            Case "timbrarTFD", "timbrarRetencionTFD"
-                Return Me.Timbrar(If(a.ContainsKey("xml"), a("xml"), a("xmlCFDI")), True, True)
+            Case "timbrar", "timbrar3", "timbrarTFD", "timbrarConSello", "timbrarRetencion", "timbrarRetencionTFD", "timbrarSP"
+                Return Me.Timbrar(If(a.ContainsKey("xml"), a("xml"), a("xmlCFDI")), True, operacion.EndsWith("TFD"))
             Case "timbrarJSON", "timbrarJSON2", "timbrarJSON3", "timbrarRetencionJSON"
                 Return Me.Timbrar(a("jsonB64"), False, True)
             Case "timbrarTXT", "timbrarTXT2", "timbrarTXT3"
