@@ -307,7 +307,7 @@ Public Class ServicioTimbradoWS
     End Sub
     
     '''<remarks/>
-    <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:ServicioTimbradoWS#timbrar3", requestNamespace:="urn:ws_api", responseNamespace:="urn:ws_api")>  _
+    <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:ServicioTimbradoWS#timbrarTFD", requestNamespace:="urn:ws_api", responseNamespace:="urn:ws_api")>  _
     Public Function timbrarTFD(ByVal apikey As String, ByVal xmlCFDI As String) As <System.Xml.Serialization.SoapElementAttribute("return")> RespuestaTimbrado
         ' The name passed to Invoke must match the enclosing function's own name. The base class
         ' looks up this method's SOAP attribute and parameter list by that string, so renaming one
@@ -351,7 +351,7 @@ Public Class ServicioTimbradoWS
     End Sub
     
     '''<remarks/>
-    <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:ServicioTimbradoWS#timbrar3", requestNamespace:="urn:ws_api", responseNamespace:="urn:ws_api")>  _
+    <System.Web.Services.Protocols.SoapRpcMethodAttribute("urn:ServicioTimbradoWS#timbrarConSello", requestNamespace:="urn:ws_api", responseNamespace:="urn:ws_api")>  _
     Public Function timbrarConSello(ByVal apikey As String, ByVal xmlCFDI As String, ByVal keyPEM As String) As <System.Xml.Serialization.SoapElementAttribute("return")> RespuestaTimbrado
         ' As with timbrarTFD, this string must equal the function name. The three arguments are
         ' matched by position to apikey, xmlCFDI and keyPEM, so their order must follow the

@@ -57,9 +57,11 @@ Public Class Servicio
             For Each argumento As XmlElement In operacion.ChildNodes.OfType(Of XmlElement)()
                 argumentos(argumento.LocalName) = argumento.InnerText
             Next
-            Dim respuesta As (code As String, message As String, data As String)
+            ' A request whose SOAPAction header names another operation than its body is refused.
+            Dim accion As String = contexto.Request.Headers("SOAPAction").Trim(""""c)
+            Dim respuesta As (code As String, message As String, data As String) = ("400", "SOAPAction no corresponde a la operación", "")
             SyncLock Me.documentos
-                respuesta = Me.Despachar(operacion.LocalName, argumentos)
+                If accion.Substring(accion.IndexOf("#"c) + 1) = operacion.LocalName Then respuesta = Me.Despachar(operacion.LocalName, argumentos)
             End SyncLock
             Dim salida As Byte() = Sobre(operacion.LocalName, respuesta)
             contexto.Response.ContentType = "text/xml; charset=utf-8"
