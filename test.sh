@@ -4,4 +4,5 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/mxcomevsanotimbrado.Tests.vbproj -c Release -nologo -v quiet
 cd tests/bin/Release/net48
-mono xunit.console.exe mxcomevsanotimbrado.Tests.dll -noshadow
+# One AppDomain: Mono can hang at exit while it unloads a second one.
+mono xunit.console.exe mxcomevsanotimbrado.Tests.dll -noshadow -appdomains denied
