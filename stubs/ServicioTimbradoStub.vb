@@ -71,38 +71,38 @@ Public Class Servicio
         Loop
     End Sub
 
-    Private Function Despachar(ByVal operacion As String, ByVal a As Dictionary(Of String, String)) As (String, String, String)
-        If a("apikey") <> Me.apikey Then Return ("401", "Apikey no válida", "")
+    Private Function Despachar(ByVal operacion As String, ByVal argumentos As Dictionary(Of String, String)) As (String, String, String)
+        If argumentos("apikey") <> Me.apikey Then Return ("401", "Apikey no válida", "")
         Select Case operacion
             Case "timbrar", "timbrar3", "timbrarTFD", "timbrarConSello", "timbrarRetencion", "timbrarRetencionTFD", "timbrarSP"
-                Return Me.Timbrar(If(a.ContainsKey("xml"), a("xml"), a("xmlCFDI")), True, operacion.EndsWith("TFD"))
+                Return Me.Timbrar(If(argumentos.ContainsKey("xml"), argumentos("xml"), argumentos("xmlCFDI")), True, operacion.EndsWith("TFD"))
             Case "timbrarJSON", "timbrarJSON2", "timbrarJSON3", "timbrarRetencionJSON"
-                Return Me.Timbrar(a("jsonB64"), False, True)
+                Return Me.Timbrar(argumentos("jsonB64"), False, True)
             Case "timbrarTXT", "timbrarTXT2", "timbrarTXT3"
-                Return Me.Timbrar(a("txtB64"), False, True)
+                Return Me.Timbrar(argumentos("txtB64"), False, True)
             Case "cancelar", "cancelar2", "cancelarPFX", "cancelarPFX2", "cancelarRetencionCSD", "cancelarSP"
                 Dim documento As Documento = Nothing
-                If Not Me.documentos.TryGetValue(a("uuid"), documento) OrElse documento.estado <> "Vigente" OrElse documento.rfcEmisor <> a("rfcEmisor") Then
+                If Not Me.documentos.TryGetValue(argumentos("uuid"), documento) OrElse documento.estado <> "Vigente" OrElse documento.rfcEmisor <> argumentos("rfcEmisor") Then
                     Return ("404", "UUID no encontrado, no vigente o de otro emisor", "")
                 End If
                 documento.estado = If(documento.total > 1000, "En proceso", "Cancelado")
                 Return ("200", "Solicitud de cancelación recibida", documento.estado)
             Case "consultarEstadoSAT", "consultarCFDI"
                 Dim documento As Documento = Nothing
-                If Not Me.documentos.TryGetValue(a("uuid"), documento) Then Return ("404", "UUID no encontrado", "")
+                If Not Me.documentos.TryGetValue(argumentos("uuid"), documento) Then Return ("404", "UUID no encontrado", "")
                 Return ("200", "Consulta realizada", If(operacion = "consultarCFDI", documento.xml, documento.estado))
             Case "consultarCreditosDisponibles"
                 Return ("200", "Créditos disponibles", Me.creditos.ToString())
             Case "consultarCfdisRelacionados"
-                Return ("200", "CFDI relacionados", String.Join(vbLf, From par In Me.documentos Where par.Value.relacionados.Contains(a("uuid")) Select par.Key))
+                Return ("200", "CFDI relacionados", String.Join(vbLf, From par In Me.documentos Where par.Value.relacionados.Contains(argumentos("uuid")) Select par.Key))
             Case "consultarAutorizacionesPendientes"
                 Return ("200", "Cancelaciones pendientes", String.Join(vbLf, From par In Me.documentos Where par.Value.estado = "En proceso" Select par.Key))
             Case "autorizarCancelacion"
                 Dim documento As Documento = Nothing
-                If Not Me.documentos.TryGetValue(a("uuid"), documento) OrElse documento.estado <> "En proceso" Then
+                If Not Me.documentos.TryGetValue(argumentos("uuid"), documento) OrElse documento.estado <> "En proceso" Then
                     Return ("404", "UUID sin cancelación pendiente", "")
                 End If
-                Select Case a("respuesta")
+                Select Case argumentos("respuesta")
                     Case "Aceptar"
                         documento.estado = "Cancelado"
                     Case "Rechazar"
@@ -114,7 +114,7 @@ Public Class Servicio
             Case "validar"
                 Try
                     Dim documento As New XmlDocument()
-                    documento.LoadXml(a("xmlCFDI"))
+                    documento.LoadXml(argumentos("xmlCFDI"))
                     Return ("200", "Documento bien formado", "")
                 Catch ex As XmlException
                     Return ("301", ex.Message, "")
